@@ -358,8 +358,6 @@ Public Class NamensKartenDruck
         Dim rectName As New Rectangle(x, ypos, objImg.Width, objImg.Height)
         graphic.DrawImage(objImg, rectName)
 
-        graphic.Dispose()
-
         bolBlock = briefKopf
 
     End Sub
