@@ -5,17 +5,22 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 Module Helpers
-    ''' <summary>Opens the form as the program does (Load runs on Show), with the test glyphs in PNG/.</summary>
+    ''' <summary>
+    ''' Opens the form as the program does (Load runs on Show), with the test glyphs in PNG/, and
+    ''' puts the focus into the name box as a user clicking into it.
+    ''' </summary>
     Function OpenForm() As NamensKartenDruck
         ' Glyphs 150 px high, 30 px at the default size 6: A red, B green, b (bk.png) blue, 50 px
-        ' wide (10 at size 6); the space 100 px wide and transparent.
+        ' wide (10 at size 6); the space and "!" (RZ.png) 100 px wide and transparent.
         Glyph("A.png", Color.Red, 50)
         Glyph("B.png", Color.Lime, 50)
         Glyph("bk.png", Color.Blue, 50)
         Glyph("SP.png", Color.Transparent, 100)
+        Glyph("RZ.png", Color.Transparent, 100)
         Dim form As New NamensKartenDruck()
         form.Show()
         Application.DoEvents()
+        form.txtName.Focus()
         Return form
     End Function
 
@@ -45,11 +50,13 @@ Module Helpers
     ''' </summary>
     Function Answering(click As Action, answer As Action(Of Form)) As List(Of String)
         Dim seen As New List(Of String)
+        Dim answered As New List(Of Form)
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
                     For Each dialog As Form In Application.OpenForms
-                        If dialog.Visible AndAlso Not TypeOf dialog Is NamensKartenDruck Then
+                        If dialog.Visible AndAlso Not TypeOf dialog Is NamensKartenDruck AndAlso Not answered.Contains(dialog) Then
+                            answered.Add(dialog)
                             Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                             seen.Add(dialog.Text & ": " & If(text Is Nothing, "", text.GetValue(dialog)))
                             answer(dialog)
@@ -66,9 +73,4 @@ Module Helpers
     Function AnsweringOK(click As Action) As List(Of String)
         Return Answering(click, Sub(dialog) dialog.DialogResult = DialogResult.OK)
     End Function
-
-    ''' <summary>Raises an event such as LostFocus or Scroll through the control's own On… method.</summary>
-    Sub Raise(control As Control, method As String)
-        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
-    End Sub
 End Module
