@@ -9,9 +9,13 @@ Imports Xunit
 ''' high and A, B and b are 10 px wide, the space 20.
 ''' </summary>
 Public Class JobTests
+    ''' <summary>xunit makes a new instance for each test, so each starts from the default settings.</summary>
+    Public Sub New()
+        ResetSettings()
+    End Sub
+
     <Fact>
     Public Sub TypingDrawsEachGlyph()
-        ResetSettings()
         Using form = OpenForm()
             form.radLinks.Checked = True
             Assert.Empty(AnsweringOK(Sub() form.txtName.Text = "A b"))
@@ -27,7 +31,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub UnknownCharacterIsReportedAndRemoved()
-        ResetSettings()
         Using form = OpenForm()
             form.radLinks.Checked = True
             Dim seen = AnsweringOK(Sub() form.txtName.Text = "A#b#")
@@ -40,7 +43,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub ScrollingSetsTheFontSize()
-        ResetSettings()
         Using form = OpenForm()
             form.radLinks.Checked = True
             form.txtName.Text = "A"
@@ -55,7 +57,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub AlignmentMovesTheName()
-        ResetSettings()
         Using form = OpenForm()
             ' After the run x is 25.
             form.txtName.Text = "A"
@@ -77,7 +78,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub BackSideShowsTheCapitalsTurned()
-        ResetSettings()
         Using form = OpenForm()
             form.radLinks.Checked = True
             form.txtName.Text = "b"
@@ -95,7 +95,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub ExportSavesTheCardAsJpeg()
-        ResetSettings()
         Using form = OpenForm()
             form.txtName.Text = "A!b"
             ' At size 30: A at 10..60, "!" at 65..165, b at 170..220; x = 225, picHeight = 170.
@@ -127,7 +126,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub TopMarginIsChecked()
-        ResetSettings()
         Using form = OpenForm()
             form.txtORand.Focus()
             form.txtORand.Text = "5a"
@@ -142,7 +140,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub StandardSettingsAreSetAndStored()
-        ResetSettings()
         Using form = OpenForm()
             form.trBar.Value = 20
             form.radRechts.Checked = True
@@ -163,7 +160,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub BackSideBoxEnablesTheGap()
-        ResetSettings()
         Using form = OpenForm()
             form.chkBST.Checked = False
             Assert.False(form.txtAbstBlock.Enabled)
@@ -180,7 +176,6 @@ Public Class JobTests
 
     <Fact>
     Public Sub PreviewCanBeSwitchedOff()
-        ResetSettings()
         Using form = OpenForm()
             form.radLinks.Checked = True
             form.chkAutoPreview.Checked = False
