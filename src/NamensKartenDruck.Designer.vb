@@ -398,7 +398,7 @@ Partial Class NamensKartenDruck
         '
         'SaveFileDialog
         '
-        Me.SaveFileDialog.DefaultExt = "*.jpg"
+        Me.SaveFileDialog.DefaultExt = "jpg"
         Me.SaveFileDialog.Title = "Namesnkarte speichern"
         '
         'piclogo

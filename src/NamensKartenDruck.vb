@@ -230,8 +230,10 @@ Public Class NamensKartenDruck
         BMPImg = New Bitmap(CType(objStream, Stream))
         objStream.Close()
 
+        Dim oldImg As Image = PicBox.Image
         PicBox.Image = Nothing
         PicBox.Image = BMPImg
+        If oldImg IsNot Nothing Then oldImg.Dispose()
 
     End Sub
 
@@ -348,8 +350,8 @@ Public Class NamensKartenDruck
 
             graphic.DrawImage(objImg, rectBlock)
             ' The front card goes below the back side. With 80 + 100 + 50 + 10 it starts at 240.
-            ' txtAbstBlock must hold a number, or CDbl raises InvalidCastException.
-            ypos = picHeight + CDbl(txtAbstBlock.Text) + CDbl(txtORand.Text) + 10    '2. Namenskarte aus zu druckende Hämöe positionieren
+            ' Val reads a gap that is no number as 0.
+            ypos = picHeight + Val(txtAbstBlock.Text) + CDbl(txtORand.Text) + 10    '2. Namenskarte aus zu druckende Hämöe positionieren
         End If
 
         objImg = PicBox.Image

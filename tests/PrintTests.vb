@@ -33,6 +33,12 @@ Public Class PrintTests
             page = PrintedPage(form)
             Assert.True(IsColour(page, 10 + 15, 260 + 25, Color.Red))
             Assert.False(IsColour(page, 10 + 765, 9 + 266, Color.Red))
+
+            ' A gap that is no number counts as 0: the card starts at 50 + 0 + 250 + 10 = 310.
+            form.chkBST.Checked = True
+            form.txtAbstBlock.Text = "abc"
+            page = PrintedPage(form)
+            Assert.True(IsColour(page, 10 + 15, 310 + 25, Color.Red))
         End Using
     End Sub
 End Class
