@@ -143,7 +143,7 @@ Public Class NamensKartenDruck
             End If
 
             objStream = New FileStream(strPNGPath & "\" & strSearch, FileMode.Open, FileAccess.Read)
-            BMPImg = New Bitmap(CType(objStream, Stream))
+            BMPImg = New Bitmap(objStream)
             objStream.Close()
 
             ' The size 1..30 becomes a scale factor. At size 6 it is 0.2, so a 500 pixel wide
@@ -227,7 +227,7 @@ Public Class NamensKartenDruck
         Dim objStream As FileStream
         objStream = New FileStream(strPNGPath & "\" & bgfile, FileMode.Open, FileAccess.Read)
         Dim BMPImg As Bitmap
-        BMPImg = New Bitmap(CType(objStream, Stream))
+        BMPImg = New Bitmap(objStream)
         objStream.Close()
 
         Dim oldImg As Image = PicBox.Image
@@ -244,7 +244,7 @@ Public Class NamensKartenDruck
         Dim objStream As FileStream
         objStream = New FileStream(strPNGPath & "\" & bgfile, FileMode.Open, FileAccess.Read)
         Dim BMPImg As Bitmap
-        BMPImg = New Bitmap(CType(objStream, Stream))
+        BMPImg = New Bitmap(objStream)
         objStream.Close()
 
         picBlockSpiegel.Image = Nothing
@@ -318,9 +318,7 @@ Public Class NamensKartenDruck
     End Sub
 
     Private Sub PrintDocument_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument.PrintPage
-        Dim Druck As System.Drawing.Printing.PrintPageEventArgs = e
-
-        Dim graphic As Graphics = Druck.Graphics
+        Dim graphic As Graphics = e.Graphics
 
         Dim objImg As Image
         Dim x As Integer
@@ -590,7 +588,7 @@ Public Class NamensKartenDruck
     End Sub
 
     Private Sub piclogo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles piclogo.Click
-        Dim proc As Process = System.Diagnostics.Process.Start("http://www.jaltaria.at")
+        System.Diagnostics.Process.Start("http://www.jaltaria.at")
     End Sub
 
     Private Sub chkAutoPreview_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAutoPreview.CheckedChanged
