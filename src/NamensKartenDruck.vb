@@ -326,7 +326,7 @@ Public Class NamensKartenDruck
         Dim ypos As Integer = 0
 
         ' PrintPage forces the back side to render, then restores the previous state.
-        Dim briefKopf As Boolean = bolBlock
+        Dim orgBlock As Boolean = bolBlock
 
         bolBlock = True
         createOBPreview()
@@ -358,7 +358,7 @@ Public Class NamensKartenDruck
         Dim rectName As New Rectangle(x, ypos, objImg.Width, objImg.Height)
         graphic.DrawImage(objImg, rectName)
 
-        bolBlock = briefKopf
+        bolBlock = orgBlock
 
     End Sub
 
